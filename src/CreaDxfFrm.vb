@@ -147,10 +147,8 @@ Public Class CreaDxfFrm
         Dim PasLung As Single 'espresso in m. Vengono effettuate delle suddivisioni di 5 cm di lunghezza
         Dim z As Single
         Dim [ENum] As Single
-        ' End shears are stored as Short, so each is rounded to a whole number, and a value beyond
-        ' the Short range raises an overflow.
-        Dim OscCRit(nTra, nCC) As Short
-        Dim OscTutte(nTra, nCC) As Short
+        Dim OscCRit(nTra, nCC) As Single
+        Dim OscTutte(nTra, nCC) As Single
         Dim xPrec, YPrec As Single
         Dim x, y As Single
         Dim x0(nTra) As Single 'Coordinata orizzontale dell'inizio di ogni singola trave

@@ -166,6 +166,7 @@ ByVal e As System.EventArgs) Handles Me.FormClosing
     Public Sub LeggiScriviDati(ByVal Leggi As Boolean)
         Dim i, j As Short, OK As Boolean
         If Leggi Then
+            ER = False
             ResetTesto(TxtInp)
             InpOut.LeggiDati(FileInp, TxtInp.Testo, TxtInp.NumRighe)
         Else
