@@ -144,7 +144,7 @@ Public Class CarMomFrm
     Private Sub EscBtn_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles EscBtn.Click
         ContrNum = False
         ''elimina le righe inutili
-        EliminaRighe(CarMomDgv, nTra)
+        If RigheDaEliminare Then EliminaRighe(CarMomDgv, nTra)
         RigheDaEliminare = False
         Me.Close()
     End Sub

@@ -2,7 +2,7 @@ Public Class LungFrm
 
     ''' <summary>
     ''' True while the grid holds the rows added in Load. It is cleared after they are removed, so
-    ''' the FormClosing raised by Close does not remove them again.
+    ''' FormClosing and Annulla, in whichever order they run, do not remove them again.
     ''' </summary>
     Public RigheDaEliminare As Boolean
 
@@ -78,7 +78,7 @@ Public Class LungFrm
 
     Private Sub EscBtn_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles EscBtn.Click
 
-        Main.EliminaRighe(LungDgv, Main.nTra)
+        If RigheDaEliminare Then Main.EliminaRighe(LungDgv, Main.nTra)
         RigheDaEliminare = False
         Me.Close()
 

@@ -84,6 +84,31 @@ Public Class RegoleTests
     End Sub
 
     <Fact>
+    Public Sub LungFrmECarMomFrm_AnnullaDalMenuNonCambiaNulla()
+        Trave(10, 4, 5)
+        Dim Errore As Exception = Nothing
+        Dim Annulla = Sub(Griglia As DataGridView, Esc As Button)
+                          Griglia.Item(0, 0).Value = "9"
+                          Try
+                              Esc.PerformClick()
+                          Catch Ex As Exception
+                              Errore = Ex
+                          End Try
+                      End Sub
+        Dim Risposta = Quando(Function(F) F Is Forms.LungFrm, Sub(F) Annulla(Forms.LungFrm.LungDgv, Forms.LungFrm.EscBtn))
+        Forms.MomCad.LunghezzaTrattiToolStripMenuItem.PerformClick()
+        Assert.True(Risposto(Risposta))
+        Risposta = Quando(Function(F) F Is Forms.CarMomFrm, Sub(F) Annulla(Forms.CarMomFrm.CarMomDgv, Forms.CarMomFrm.EscBtn))
+        Forms.MomCad.CaricoEMomentiFlettentiToolStripMenuItem.PerformClick()
+        Assert.True(Risposto(Risposta))
+
+        Assert.Null(Errore)
+        Assert.Equal({0, 4.0!, 5.0!}, Main.Ltra)
+        Assert.Equal(10.0!, Main.Q1(1, 1))
+        Assert.False(Main.DatiDaSalvare)
+    End Sub
+
+    <Fact>
     Public Sub CreaDxfFrm_UnaScalaNonPositivaDaUnAvvisoENonScriveNulla()
         Trave(10, 4)
         Dim F = Forms.CreaDxfFrm
