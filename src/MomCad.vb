@@ -36,8 +36,9 @@ Public Class MomCad
 
         dlg.Filter = "File di input per MomCad (*.CAD)|*.CAD"
         dlg.ShowDialog()
-        ' FileName stays empty when the dialog is cancelled, so nothing is loaded.
-        If dlg.FileName <> "" Then
+        ' FileName stays empty when the dialog is cancelled, so nothing is loaded. Unsaved data get
+        ' the same prompt as New and Exit, and Cancel keeps them.
+        If dlg.FileName <> "" AndAlso EffettuaChiusura(True) Then
             FileInp = dlg.FileName
             LeggiScriviDati(True)
         End If

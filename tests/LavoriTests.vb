@@ -163,13 +163,20 @@ Public Class LavoriTests
     End Sub
 
     <Fact>
-    Public Sub J09_ApriLeggeIlFileDati()
+    Public Sub J09_ApriChiedeDiSalvareEPoiLeggeIlFileDati()
         Dim Cad = Path.Combine(Cartella, "due.CAD")
         File.WriteAllLines(Cad, {"2, 1", "4, 5", "10, 10, 0, -20, 10, 10, -20, 0", "50, 20, True, 10, 3"})
-        Dim Risposta = ScegliFile(Cad)
+        Trave(10, 4)
+        Main.DatiDaSalvare = True
+        Dim Annulla = Rispondi("Cancel"), Scelta = ScegliFile(Cad)
+        Forms.MomCad.ApriToolStripMenuItem.PerformClick()
+        Assert.True(Risposto(Scelta)) : Assert.True(Risposto(Annulla))
+        Assert.Equal(1S, Main.nTra) : Assert.True(Main.DatiDaSalvare)
+
+        Dim No = Rispondi("No"), Risposta = ScegliFile(Cad)
         Forms.MomCad.ApriToolStripMenuItem.PerformClick()
 
-        Assert.True(Risposto(Risposta))
+        Assert.True(Risposto(Risposta)) : Assert.True(Risposto(No))
         Assert.Equal(Cad, Main.FileInp)
         Assert.Equal(2S, Main.nTra) : Assert.Equal(1S, Main.nCC)
         Assert.Equal({0, 4.0!, 5.0!}, Main.Ltra)
