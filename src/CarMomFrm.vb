@@ -7,10 +7,10 @@ Public Class CarMomFrm
         Dim Pt As Point
         Dim Contarighe, nn As Int16
         Dim HDgv As Int16
-        ' Only rows 1 to 50 are allocated, so nTra must not exceed 50.
-        ReDim TmpQ(50, nCC)
-        ReDim TmpMs(50, nCC)
-        ReDim TmpMd(50, nCC)
+        ' Only rows 1 to nTraMax are allocated, so nTra must not exceed nTraMax.
+        ReDim TmpQ(nTraMax, nCC)
+        ReDim TmpMs(nTraMax, nCC)
+        ReDim TmpMd(nTraMax, nCC)
         ' Keeps the CellEnter handler from rewriting cells while the grid is being filled.
         ContrNum = False
         For nn = 1 To nCC

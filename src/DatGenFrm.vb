@@ -25,7 +25,7 @@ Public Class DatGenFrm
 
         ' Preserve keeps what was entered for the spans and diagrams that remain.
         ReDim Preserve Main.Ltra(Main.nTra)
-        ReDim Preserve Main.Q1(50, Main.nCC), Main.Q2(50, Main.nCC), Main.Ms(50, Main.nCC), Main.Md(50, Main.nCC)
+        ReDim Preserve Main.Q1(Main.nTraMax, Main.nCC), Main.Q2(Main.nTraMax, Main.nCC), Main.Ms(Main.nTraMax, Main.nCC), Main.Md(Main.nTraMax, Main.nCC)
 
         MomCad.AttivaMenu()
         Me.Close()

@@ -24,9 +24,9 @@ Public Class MomCad
             FileInp = ""
             nTra = 0 : nCC = 0
             ReDim Ltra(nTra)
-            ' The span dimension stays fixed at 50 while the load case dimension follows nCC, so
-            ' span indexes must stay at or below 50.
-            ReDim Q1(50, nCC) : ReDim Q2(50, nCC) : ReDim Ms(50, nCC) : ReDim Md(50, nCC)
+            ' The span dimension stays fixed at nTraMax while the load case dimension follows nCC,
+            ' so span indexes must stay at or below nTraMax.
+            ReDim Q1(nTraMax, nCC) : ReDim Q2(nTraMax, nCC) : ReDim Ms(nTraMax, nCC) : ReDim Md(nTraMax, nCC)
             ' With both counts at zero, every data menu except general data is disabled.
             AttivaMenu()
         End If
@@ -182,7 +182,7 @@ ByVal e As System.EventArgs) Handles Me.FormClosing
             ' Arrays are sized from the counts just read; index 0 stays unused because every loop
             ' starts at 1.
             ReDim Ltra(nTra)
-            ReDim Q1(50, nCC) : ReDim Q2(50, nCC) : ReDim Ms(50, nCC) : ReDim Md(50, nCC)
+            ReDim Q1(nTraMax, nCC) : ReDim Q2(nTraMax, nCC) : ReDim Ms(nTraMax, nCC) : ReDim Md(nTraMax, nCC)
         End If
         OK = False
         ' Span lengths form one group, and each load case forms its own group.
@@ -220,7 +220,7 @@ ByVal e As System.EventArgs) Handles Me.FormClosing
         Input(InputFile, nCC)
         ReDim Ltra(nTra)
         For j = 1 To nTra : Input(InputFile, Ltra(j)) : Next
-        ReDim Q1(50, nCC) : ReDim Q2(50, nCC) : ReDim Ms(50, nCC) : ReDim Md(50, nCC)
+        ReDim Q1(nTraMax, nCC) : ReDim Q2(nTraMax, nCC) : ReDim Ms(nTraMax, nCC) : ReDim Md(nTraMax, nCC)
         For i = 1 To nCC
             For j = 1 To nTra
                 Input(InputFile, Q1(j, i))

@@ -56,7 +56,7 @@ Public Class LavoriTests
     Public Sub J04_CarichiEMomentiPerDiagrammaConUgualeEAttivanoIlDxf()
         Trave(0, 4, 5)
         Main.nCC = 2
-        ReDim Main.Q1(50, 2) : ReDim Main.Q2(50, 2) : ReDim Main.Ms(50, 2) : ReDim Main.Md(50, 2)
+        ReDim Main.Q1(Main.nTraMax, 2) : ReDim Main.Q2(Main.nTraMax, 2) : ReDim Main.Ms(Main.nTraMax, 2) : ReDim Main.Md(Main.nTraMax, 2)
         Forms.MomCad.AttivaMenu()
         Assert.False(Forms.MomCad.CreaFileDXFToolStripMenuItem.Enabled)
 

@@ -62,7 +62,7 @@ Public MustInherit Class ProvaMomCad
             F.Dispose()
         Next
         Main.nTra = 0 : Main.nCC = 0 : Main.ER = False : Main.DatiDaSalvare = False
-        ReDim Main.Ltra(0) : ReDim Main.Q1(50, 0) : ReDim Main.Q2(50, 0) : ReDim Main.Ms(50, 0) : ReDim Main.Md(50, 0)
+        ReDim Main.Ltra(0) : ReDim Main.Q1(Main.nTraMax, 0) : ReDim Main.Q2(Main.nTraMax, 0) : ReDim Main.Ms(Main.nTraMax, 0) : ReDim Main.Md(Main.nTraMax, 0)
         Main.ScalaL = 0 : Main.ScalaM = 0 : Main.DisegnaV = False : Main.ScalaV = 0 : Main.DistV = 0
         Main.FileInp = "" : Main.CaricoLineare = False
         Directory.CreateDirectory(Cartella)
@@ -72,7 +72,7 @@ Public MustInherit Class ProvaMomCad
     ''' <summary>One load diagram with the uniform load Q on every span of the given lengths.</summary>
     Protected Sub Trave(ByVal Q As Single, ByVal ParamArray Lunghezze() As Single)
         Main.nTra = Lunghezze.Length : Main.nCC = 1
-        ReDim Main.Ltra(Main.nTra) : ReDim Main.Q1(50, 1) : ReDim Main.Q2(50, 1) : ReDim Main.Ms(50, 1) : ReDim Main.Md(50, 1)
+        ReDim Main.Ltra(Main.nTra) : ReDim Main.Q1(Main.nTraMax, 1) : ReDim Main.Q2(Main.nTraMax, 1) : ReDim Main.Ms(Main.nTraMax, 1) : ReDim Main.Md(Main.nTraMax, 1)
         For i = 1 To Main.nTra
             Main.Ltra(i) = Lunghezze(i - 1) : Main.Q1(i, 1) = Q : Main.Q2(i, 1) = Q
         Next
