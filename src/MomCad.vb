@@ -1,7 +1,7 @@
 Public Class MomCad
 #Region " Gestione form "
     Private Sub MomCad_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
-        VersLbl.Text = "versione 3.3.b del 05.14" 'AssemblyFileVersion
+        VersLbl.Text = Vers 'AssemblyFileVersion
         DatiDaSalvare = False
     End Sub
     Private Sub NuovoToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles NuovoToolStripMenuItem.Click
