@@ -56,7 +56,7 @@ Public Class CarMomFrm
         VisualizzaQM()
         ' Setting the value fires ValueChanged, which reads the grid back into diagram 1 and
         ' redisplays it.
-        ContaDiagrUd.Value = CShort(nDiagr)
+        ContaDiagrUd.Value = nDiagr
         ContrNum = True
         Me.Visible = True
         RigheDaEliminare = True
