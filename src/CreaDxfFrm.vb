@@ -146,9 +146,9 @@ Public Class CreaDxfFrm
         Dim i As Short
         Dim PasLung As Single 'espresso in m. Vengono effettuate delle suddivisioni di 5 cm di lunghezza
         Dim z As Single
-        Dim [ENum] As Single
-        Dim OscCRit(nTra, nCC) As Single
-        Dim OscTutte(nTra, nCC) As Single
+        Dim zPrec As Single
+        Dim VInizio(nTra, nCC) As Single
+        Dim VFine(nTra, nCC) As Single
         Dim xPrec, YPrec As Single
         Dim x, y As Single
         Dim x0(nTra) As Single 'Coordinata orizzontale dell'inizio di ogni singola trave
@@ -168,8 +168,8 @@ Public Class CreaDxfFrm
             For i = 1 To nTra
                 ' These hold the shear at the start and end of each span and are used for the
                 ' vertical jumps at supports.
-                OscCRit(i, j) = Vtrap(0, Ltra(i), Q1(i, j), Q1(i, j), Ms(i, j), Md(i, j))
-                OscTutte(i, j) = Vtrap(Ltra(i), Ltra(i), Q1(i, j), Q1(i, j), Ms(i, j), Md(i, j))
+                VInizio(i, j) = Vtrap(0, Ltra(i), Q1(i, j), Q1(i, j), Ms(i, j), Md(i, j))
+                VFine(i, j) = Vtrap(Ltra(i), Ltra(i), Q1(i, j), Q1(i, j), Ms(i, j), Md(i, j))
             Next
         Next
 
@@ -192,13 +192,13 @@ Public Class CreaDxfFrm
                 'si disegna una serie di segmenti da A(x,y) precedente a B(x,y)
                 'quando la posizione arriva alla lunghezza della trave (Ltra(i)) si esce dal ciclo e si passa alla trave successiva
 
-                [ENum] = 0
+                zPrec = 0
                 xPrec = x0(i)
                 ' The moment is negated so positive moments plot below the axis, while shear is
                 ' plotted unnegated.
                 YPrec = -Ms(i, j) * ScalaOriz + YFlex
                 'xPrec,YPrec sono le coordinate iniziali del segmento.
-                'La variabile ENum rappresenta la lunghezza accumulata lungo la trave
+                'La variabile zPrec rappresenta la lunghezza accumulata lungo la trave
 
                 'La prima linea la traccio se il momento non è nullo
                 If i = 1 Then
@@ -210,7 +210,7 @@ Public Class CreaDxfFrm
                 End If
 
                 Do
-                    z = [ENum] + PasLung
+                    z = zPrec + PasLung
                     ' The last step is clamped to the span length so the loop test below is met
                     ' exactly. Without the clamp, the accumulated steps would never equal Ltra(i)
                     ' and the loop would not end.
@@ -221,7 +221,7 @@ Public Class CreaDxfFrm
                     y = -Mtrap(z, Ltra(i), Q1(i, j), Q1(i, j), Ms(i, j), Md(i, j)) * ScalaOriz + YFlex
                     Call Linea(xPrec, YPrec, x, y, nLin, x1a, y1a, x2a, y2a)
 
-                    [ENum] = z       'Aggiorna le coordinate precedenti
+                    zPrec = z       'Aggiorna le coordinate precedenti
                     xPrec = x
                     YPrec = y
                 Loop Until z = Ltra(i)
@@ -250,33 +250,33 @@ Public Class CreaDxfFrm
                 For i = 1 To nTra
 
                     'si disegna una serie di segmenti da A(x,y) precedente a B(x,y)
-                    [ENum] = 0
+                    zPrec = 0
                     xPrec = x0(i)
-                    YPrec = OscCRit(i, j) * ScalaOriz + YFlex
+                    YPrec = VInizio(i, j) * ScalaOriz + YFlex
 
                     If i = 1 Then
                         'Disegna il diagramma per nodi con taglio diverso da zero
-                        If OscCRit(i, j) <> 0 Then Call Linea(xPrec, YFlex, xPrec, YPrec, nLin, x1a, y1a, x2a, y2a)
+                        If VInizio(i, j) <> 0 Then Call Linea(xPrec, YFlex, xPrec, YPrec, nLin, x1a, y1a, x2a, y2a)
                     Else
                         'Per le successive solo nel caso che il taglio sia diverso dalla trave prima
-                        If OscCRit(i, j) <> OscTutte(i - 1, j) Then Call Linea(xPrec, OscTutte(i - 1, j) * ScalaOriz + YFlex, xPrec, YPrec, nLin, x1a, y1a, x2a, y2a)
+                        If VInizio(i, j) <> VFine(i - 1, j) Then Call Linea(xPrec, VFine(i - 1, j) * ScalaOriz + YFlex, xPrec, YPrec, nLin, x1a, y1a, x2a, y2a)
                     End If
 
                     Do
-                        z = [ENum] + PasLung
+                        z = zPrec + PasLung
                         If z > Ltra(i) Then z = Ltra(i)
                         x = x0(i) + z * 100
                         y = Vtrap(z, Ltra(i), Q1(i, j), Q1(i, j), Ms(i, j), Md(i, j)) * ScalaOriz + YFlex
                         Call Linea(xPrec, YPrec, x, y, nLin, x1a, y1a, x2a, y2a)
 
-                        [ENum] = z       'Aggiorna le coordinate precedenti
+                        zPrec = z       'Aggiorna le coordinate precedenti
                         xPrec = x
                         YPrec = y
                     Loop Until z = Ltra(i)
 
                     If i = nTra Then
                         'Disegna il diagramma per nodi con taglio diverso da zero
-                        If OscTutte(i, j) <> 0 Then Call Linea(xPrec, YFlex, xPrec, YPrec, nLin, x1a, y1a, x2a, y2a)
+                        If VFine(i, j) <> 0 Then Call Linea(xPrec, YFlex, xPrec, YPrec, nLin, x1a, y1a, x2a, y2a)
                     End If
 
                 Next
