@@ -81,7 +81,7 @@ Public Class CarMomFrm
         VisualizzaQM()
     End Sub
 
-    Private Sub CarMomDgv_CellContent(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles CarMomDgv.CellEnter
+    Private Sub CarMomDgv_CellEnter(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles CarMomDgv.CellEnter
         'se = uguagliare il valore del campo al valore del precedente
         Dim Contarighe As Int16
         If ContrNum = False Then Exit Sub

@@ -165,7 +165,7 @@ ByVal e As System.EventArgs) Handles Me.FormClosing
         End If
     End Sub
     Public Sub LeggiScriviDati(ByVal Leggi As Boolean)
-        Dim i, j As Short, OK As Boolean
+        Dim i, j As Short, InCoda As Boolean
         If Leggi Then
             ER = False
             ResetTesto(TxtInp)
@@ -184,17 +184,17 @@ ByVal e As System.EventArgs) Handles Me.FormClosing
             ReDim Ltra(nTra)
             ReDim Q1(nTraMax, nCC) : ReDim Q2(nTraMax, nCC) : ReDim Ms(nTraMax, nCC) : ReDim Md(nTraMax, nCC)
         End If
-        OK = False
+        InCoda = False
         ' Span lengths form one group, and each load case forms its own group.
-        For j = 1 To nTra : LeggiScriviSingle(Leggi, Ltra(j), OK) : OK = True : Next
+        For j = 1 To nTra : LeggiScriviSingle(Leggi, Ltra(j), InCoda) : InCoda = True : Next
         For i = 1 To nCC
-            OK = False
+            InCoda = False
             For j = 1 To nTra
-                LeggiScriviSingle(Leggi, Q1(j, i), OK)
-                OK = True
-                LeggiScriviSingle(Leggi, Q2(j, i), OK)
-                LeggiScriviSingle(Leggi, Ms(j, i), OK)
-                LeggiScriviSingle(Leggi, Md(j, i), OK)
+                LeggiScriviSingle(Leggi, Q1(j, i), InCoda)
+                InCoda = True
+                LeggiScriviSingle(Leggi, Q2(j, i), InCoda)
+                LeggiScriviSingle(Leggi, Ms(j, i), InCoda)
+                LeggiScriviSingle(Leggi, Md(j, i), InCoda)
             Next
         Next
         ' The drawing settings come last and form one group starting at ScalaL.
@@ -239,26 +239,26 @@ ByVal e As System.EventArgs) Handles Me.FormClosing
         AttivaMenu()
     End Sub
     Public Sub ScriviDati()
-        Dim InputFile As Integer = FreeFile(), TestoWrite As String
+        Dim OutputFile As Integer = FreeFile(), TestoWrite As String
         Dim i, j As Short
-        FileOpen(InputFile, FileOut, OpenMode.Output)
+        FileOpen(OutputFile, FileOut, OpenMode.Output)
         ' Example for nTra=2, nCC=1: the line "2, 1", one line of lengths, one line of Q1, Q2, Ms,
         ' Md per span, then the settings line.
-        PrintLine(InputFile, Format(nTra, "") & ", " & Format(nCC, ""))
+        PrintLine(OutputFile, Format(nTra, "") & ", " & Format(nCC, ""))
         ' Ltra(1) is written before the loop, so this assumes nTra is at least 1.
         TestoWrite = VirgPuntN(Ltra(1))
         For j = 2 To nTra : TestoWrite = TestoWrite & ", " & VirgPuntN(Ltra(j)) : Next
-        PrintLine(InputFile, TestoWrite)
+        PrintLine(OutputFile, TestoWrite)
         For i = 1 To nCC
             For j = 1 To nTra
                 TestoWrite = VirgPuntN(Q1(j, i)) & ", " & VirgPuntN(Q2(j, i)) & ", " & VirgPuntN(Ms(j, i)) _
                         & ", " & VirgPuntN(Md(j, i))
-                PrintLine(InputFile, TestoWrite)
+                PrintLine(OutputFile, TestoWrite)
             Next
         Next
-        PrintLine(InputFile, VirgPuntN(ScalaL) & ", " & VirgPuntN(ScalaM) & ", " & Format(DisegnaV, "") & _
+        PrintLine(OutputFile, VirgPuntN(ScalaL) & ", " & VirgPuntN(ScalaM) & ", " & Format(DisegnaV, "") & _
          ", " & VirgPuntN(ScalaV) & ", " & VirgPuntN(DistV))
-        FileClose(InputFile)
+        FileClose(OutputFile)
     End Sub
 #End Region
 
