@@ -6,7 +6,7 @@ Public Class LavoriTests
     Inherits ProvaMomCad
 
     <Fact>
-    Public Sub J01_LaFinestraPrincipaleSiApreSenzaDati()
+    Public Sub LaFinestraPrincipaleSiApreSenzaDati()
         With Forms.MomCad
             Assert.Equal("MomCad 2012", .Text)
             Assert.Equal("MomCad", .ProgrLbl.Text)
@@ -19,7 +19,7 @@ Public Class LavoriTests
     End Sub
 
     <Fact>
-    Public Sub J02_DatiGeneraliDimensionanoIDatiETengonoQuelliInseriti()
+    Public Sub DatiGeneraliDimensionanoIDatiETengonoQuelliInseriti()
         Trave(10, 4)
         Dim Risposta = Quando(Function(F) F Is Forms.DatGenFrm, _
                               Sub(F)
@@ -40,7 +40,7 @@ Public Class LavoriTests
     End Sub
 
     <Fact>
-    Public Sub J03_LunghezzaTrattiSalvaUnaLunghezzaATratto()
+    Public Sub LunghezzaTrattiSalvaUnaLunghezzaATratto()
         Trave(0, 0, 0)
         Forms.LungFrm.Show()
         Assert.Equal(2, Forms.LungFrm.LungDgv.RowCount)
@@ -53,7 +53,7 @@ Public Class LavoriTests
     End Sub
 
     <Fact>
-    Public Sub J04_CarichiEMomentiPerDiagrammaConUgualeEAttivanoIlDxf()
+    Public Sub CarichiEMomentiPerDiagrammaConUgualeEAttivanoIlDxf()
         Trave(0, 4, 5)
         Main.nCC = 2
         ReDim Main.Q1(Main.nTraMax, 2) : ReDim Main.Q2(Main.nTraMax, 2) : ReDim Main.Ms(Main.nTraMax, 2) : ReDim Main.Md(Main.nTraMax, 2)
@@ -80,7 +80,7 @@ Public Class LavoriTests
     End Sub
 
     <Fact>
-    Public Sub J05_CaricoCostanteELineareDisattivato()
+    Public Sub CaricoCostanteELineareDisattivato()
         Main.CaricoLineare = True
         With Forms.MomCad
             .CostanteToolStripMenuItem.PerformClick()
@@ -92,7 +92,7 @@ Public Class LavoriTests
     End Sub
 
     <Fact>
-    Public Sub J06_AnteprimaDisegnaIlDiagrammaCentratoEAncoraDopoIlRidimensionamento()
+    Public Sub AnteprimaDisegnaIlDiagrammaCentratoEAncoraDopoIlRidimensionamento()
         Trave(10, 4)
         Forms.CreaDxfFrm.Show()
         Forms.CreaDxfFrm.ScalaLTxt.Text = "50"
@@ -130,7 +130,7 @@ Public Class LavoriTests
     End Sub
 
     <Fact>
-    Public Sub J07_CreaDxfScriveLeLineeDelDiagramma()
+    Public Sub CreaDxfScriveLeLineeDelDiagramma()
         Trave(10, 4)
         Dim Dxf = Path.Combine(Cartella, "trave.dxf")
         Forms.CreaDxfFrm.Show()
@@ -147,7 +147,7 @@ Public Class LavoriTests
     End Sub
 
     <Fact>
-    Public Sub J08_SalvaScriveIlFileDati()
+    Public Sub SalvaScriveIlFileDati()
         Trave(10, 4)
         Main.ScalaL = 50 : Main.ScalaM = 20 : Main.DatiDaSalvare = True
         Dim Cad = Path.Combine(Cartella, "trave.CAD")
@@ -163,7 +163,7 @@ Public Class LavoriTests
     End Sub
 
     <Fact>
-    Public Sub J09_ApriChiedeDiSalvareEPoiLeggeIlFileDati()
+    Public Sub ApriChiedeDiSalvareEPoiLeggeIlFileDati()
         Dim Cad = Path.Combine(Cartella, "due.CAD")
         File.WriteAllLines(Cad, {"2, 1", "4, 5", "10, 10, 0, -20, 10, 10, -20, 0", "50, 20, True, 10, 3"})
         Trave(10, 4)
@@ -186,7 +186,7 @@ Public Class LavoriTests
     End Sub
 
     <Fact>
-    Public Sub J10_NuovoChiedeDiSalvareEPoiCancellaIDati()
+    Public Sub NuovoChiedeDiSalvareEPoiCancellaIDati()
         Trave(10, 4)
         Main.DatiDaSalvare = True
         Dim Annulla = Rispondi("Cancel")
@@ -203,7 +203,7 @@ Public Class LavoriTests
     End Sub
 
     <Fact>
-    Public Sub J11_EsciChiedeDiSalvareEAnnullaLasciaIlProgrammaAperto()
+    Public Sub EsciChiedeDiSalvareEAnnullaLasciaIlProgrammaAperto()
         Trave(10, 4)
         Main.DatiDaSalvare = True
         Dim Annulla = Rispondi("Cancel")
@@ -215,7 +215,7 @@ Public Class LavoriTests
     End Sub
 
     <Fact>
-    Public Sub J12_InformazioniMostraNomeEVersione()
+    Public Sub InformazioniMostraNomeEVersione()
         Dim Risposta = Quando(Function(F) F Is Forms.InfoFrm, _
                               Sub(F)
                                   Assert.Equal("MomCad", Forms.InfoFrm.ProgrLbl.Text)
